@@ -63,7 +63,7 @@ Public Class frmMain
 
         index = e.CurrentTabIndex
 
-        ' Both buttons stay disabled unless a branch below turns them back on.
+        ' Both buttons stay disabled while a job runs; the other branches turn them back on.
         Cursor = Cursors.WaitCursor
         Me.AdvancedWizard1.NextButtonEnabled = False
         Me.AdvancedWizard1.BackButtonEnabled = False
@@ -116,6 +116,8 @@ Public Class frmMain
 
                 Else
                     e.AllowPageChange = False
+                    Me.AdvancedWizard1.NextButtonEnabled = True
+                    Me.AdvancedWizard1.BackButtonEnabled = True
                 End If
         End Select
 
@@ -173,7 +175,7 @@ Public Class frmMain
 
     Private Sub lnkViewFile_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkViewFile.LinkClicked
         Try
-            Call Me.OpenFolder(Me.txtDestination.Text, "explore")
+            Call Me.OpenFolder(Me._FileSplitMerge.OutputPath, "explore")
         Catch ex As Exception
 
         End Try
@@ -318,7 +320,9 @@ Public Class frmMain
         ' AdvancedWizard1_Next tests for this value of 100.
         Me.ProgressBar1.Value = 100
         Me.ProgressBar1.Visible = False
-        Me.lnkViewFile.Visible = True
+        ' This runs on the worker thread; the link is shown on the form's thread, where its window is
+        ' made, drawn and clicked.
+        Me.Invoke(New MethodInvoker(AddressOf Me.lnkViewFile.Show))
     End Sub
 
 #End Region
