@@ -3,7 +3,6 @@
 Namespace ScbSoftware.Windows.Forms
 
     Public Enum ButtonLayoutKind
-        [Default]
         Vista
     End Enum
 
