@@ -55,11 +55,10 @@ Public Class SplitMerge
         Try
             Dim pieceBase As String = Path.ChangeExtension(FileName, Nothing)
             Dim pieces As New List(Of String) From {FileName}
-            Dim total As Long = FileSize(FileName)
             Do While File.Exists(PieceName(pieceBase, pieces.Count + 1))
                 pieces.Add(PieceName(pieceBase, pieces.Count + 1))
-                total += FileSize(pieces(pieces.Count - 1))
             Loop
+            Dim total As Long = pieces.Sum(Function(piece) FileSize(piece))
             Using target As FileStream = File.Create(Path.Combine(OutputPath, Path.GetFileName(pieceBase)))
                 For Each piece As String In pieces
                     Using source As FileStream = File.OpenRead(piece)
