@@ -102,7 +102,7 @@ Public Class frmMain
                     End If
 
                     ' The work runs on a background thread, so this is 100 only if ResetControls
-                    ' has already run; otherwise Next and Back stay disabled.
+                    ' has already run; otherwise ResetControls turns Next and Back on when the job ends.
                     If Me.ProgressBar1.Value = 100 Then
                         Me.AdvancedWizard1.NextButtonEnabled = True
                         Me.AdvancedWizard1.BackButtonEnabled = True
@@ -153,6 +153,8 @@ Public Class frmMain
         If Me.radMergeFile.Checked Then
             ' A merge is started from the first piece, which ends in .001.
             Me.OpenFileDialog1.Filter = "*.001（分割的第一个文件）|*.001"
+        Else
+            Me.OpenFileDialog1.Filter = ""
         End If
 
         If Me.OpenFileDialog1.ShowDialog = DialogResult.OK Then
@@ -248,17 +250,16 @@ Public Class frmMain
                 .ChunkSize = 4613734400
             ElseIf Me.radCustom.Checked Then
                 ' The list holds only Byte, KB and MB; "GB" is reached only by typing it. Text
-                ' that matches no case leaves ChunkSize as it was. CInt throws OverflowException
-                ' above 2147483647, e.g. 2048 MB.
+                ' that matches no case leaves ChunkSize as it was.
                 Select Case Me.cboUnit.Text
                     Case "Byte"
-                        .ChunkSize = CInt(Me.txtCustomSize.Text)
+                        .ChunkSize = CLng(Me.txtCustomSize.Text)
                     Case "KB"
-                        .ChunkSize = CInt(CDbl(Me.txtCustomSize.Text) * 1024)
+                        .ChunkSize = CLng(CDbl(Me.txtCustomSize.Text) * 1024)
                     Case "MB"
-                        .ChunkSize = CInt(CDbl(Me.txtCustomSize.Text) * 1024 * 1024)
+                        .ChunkSize = CLng(CDbl(Me.txtCustomSize.Text) * 1024 * 1024)
                     Case "GB"
-                        .ChunkSize = CInt(CDbl(Me.txtCustomSize.Text) * 1024 * 1024 * 1024)
+                        .ChunkSize = CLng(CDbl(Me.txtCustomSize.Text) * 1024 * 1024 * 1024)
                 End Select
             End If
 
@@ -286,7 +287,13 @@ Public Class frmMain
         End With
     End Sub
 
+    ' SplitMerge raises its events on the job's thread; each handler below hands itself to the form's
+    ' thread, where the controls are changed.
     Private Sub _FileSplitMerge_FileMergeCompleted(ByVal ErrorMessage As String) Handles _FileSplitMerge.FileMergeCompleted
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of String)(AddressOf _FileSplitMerge_FileMergeCompleted), ErrorMessage)
+            Return
+        End If
         If ErrorMessage = "" Then
             Me.lblTip.Text = "合并文件完成！"
         Else
@@ -297,6 +304,10 @@ Public Class frmMain
     End Sub
 
     Private Sub _FileSplitMerge_FileSplitCompleted(ByVal ErrorMessage As String) Handles _FileSplitMerge.FileSplitCompleted
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of String)(AddressOf _FileSplitMerge_FileSplitCompleted), ErrorMessage)
+            Return
+        End If
         If ErrorMessage = "" Then
             Me.lblTip.Text = "分割文件完成！"
         Else
@@ -307,6 +318,10 @@ Public Class frmMain
     End Sub
 
     Private Sub _FileSplitMerge_UpdateProgress(ByVal Progress As Double) Handles _FileSplitMerge.UpdateProgress
+        If Me.InvokeRequired Then
+            Me.Invoke(New Action(Of Double)(AddressOf _FileSplitMerge_UpdateProgress), Progress)
+            Return
+        End If
         ' Each event carries an increment, not a total. Values at or above Maximum (default 100)
         ' are skipped; ResetControls sets the final 100.
         Me._Progress = Me._Progress + Progress
@@ -320,9 +335,9 @@ Public Class frmMain
         ' AdvancedWizard1_Next tests for this value of 100.
         Me.ProgressBar1.Value = 100
         Me.ProgressBar1.Visible = False
-        ' This runs on the worker thread; the link is shown on the form's thread, where its window is
-        ' made, drawn and clicked.
-        Me.Invoke(New MethodInvoker(AddressOf Me.lnkViewFile.Show))
+        Me.lnkViewFile.Visible = True
+        Me.AdvancedWizard1.NextButtonEnabled = True
+        Me.AdvancedWizard1.BackButtonEnabled = True
     End Sub
 
 #End Region

@@ -2,21 +2,15 @@
 Public Class WizardTests
     Inherits TestFolder
 
+    ' Makes a control that is changed from the job's thread throw, as .NET does under a debugger.
+    Public Sub New()
+        Control.CheckForIllegalCrossThreadCalls = True
+    End Sub
+
     <Fact>
     Public Sub SplitsAFileAndMergesItsPiecesBack()
         Dim content As Byte() = WriteFile("data.bin", 2600)
-        Using form As New frmMain()
-            form.Show()
-            form.radSplitFile.Checked = True
-            PressNext(form)
-            form.txtOriginalFile.Text = Path.Combine(Folder, "data.bin")
-            form.txtDestination.Text = Folder
-            form.radCustom.Checked = True
-            form.txtCustomSize.Text = "1"
-            form.cboUnit.Text = "KB"
-            PressNext(form)
-            WaitForJob(form, "分割文件完成！")
-        End Using
+        SplitData("1", "KB")
         Assert.Equal(3, Directory.GetFiles(Folder, "data.bin.0*").Length)
 
         Dim target As String = Directory.CreateDirectory(Path.Combine(Folder, "merged")).FullName
@@ -30,6 +24,29 @@ Public Class WizardTests
             WaitForJob(form, "合并文件完成！")
         End Using
         Assert.Equal(content, File.ReadAllBytes(Path.Combine(target, "data.bin")))
+    End Sub
+
+    <Fact>
+    Public Sub SplitsIntoOnePieceWhenTheCustomSizeIsAbove2GB()
+        Dim content As Byte() = WriteFile("data.bin", 2600)
+        SplitData("2048", "MB")
+        Assert.Equal(content, File.ReadAllBytes(Path.Combine(Folder, "data.bin.001")))
+    End Sub
+
+    ' Splits data.bin in the test's folder into pieces of the given custom size.
+    Private Sub SplitData(ByVal size As String, ByVal unit As String)
+        Using form As New frmMain()
+            form.Show()
+            form.radSplitFile.Checked = True
+            PressNext(form)
+            form.txtOriginalFile.Text = Path.Combine(Folder, "data.bin")
+            form.txtDestination.Text = Folder
+            form.radCustom.Checked = True
+            form.txtCustomSize.Text = size
+            form.cboUnit.Text = unit
+            PressNext(form)
+            WaitForJob(form, "分割文件完成！")
+        End Using
     End Sub
 
     Private Sub PressNext(ByVal form As frmMain)
@@ -46,5 +63,6 @@ Public Class WizardTests
         Assert.Equal(tip, form.lblTip.Text)
         ' The link's window belongs to the form's thread, which alone draws it and takes its clicks.
         Assert.False(form.lnkViewFile.InvokeRequired)
+        Assert.True(form.AdvancedWizard1.NextButtonEnabled AndAlso form.AdvancedWizard1.BackButtonEnabled)
     End Sub
 End Class
