@@ -101,8 +101,8 @@ Public Class frmMain
                         Call StartMergeFiles()
                     End If
 
-                    ' The work runs on a background thread, so this is 100 only if ResetControls
-                    ' has already run; otherwise ResetControls turns Next and Back on when the job ends.
+                    ' ResetControls runs on the form's thread once this handler has returned, so this is
+                    ' not yet 100 here; ResetControls turns Next and Back on when the job ends.
                     If Me.ProgressBar1.Value = 100 Then
                         Me.AdvancedWizard1.NextButtonEnabled = True
                         Me.AdvancedWizard1.BackButtonEnabled = True
