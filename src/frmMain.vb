@@ -12,7 +12,7 @@ Public Class frmMain
         '在 InitializeComponent() 调用之后添加任何初始化
     End Sub
 
-    Private NEWLINE As String = Chr(13) + Chr(10)
+    Private NEWLINE As String = vbCrLf
 
 #Region " 应用程序初始验证"
 
