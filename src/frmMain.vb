@@ -184,14 +184,14 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub OpenFolder(ByVal sFilePath As String, ByVal sArgs As String)
+    Private Sub OpenFolder(ByVal sFilePath As String, ByVal sVerb As String)
         Dim proc As New Process
         Dim startInfo As New ProcessStartInfo(sFilePath)
 
         ' A verb such as "explore" only takes effect through the shell, so UseShellExecute must be
         ' True.
         startInfo.UseShellExecute = True
-        startInfo.Verb = sArgs
+        startInfo.Verb = sVerb
         startInfo.WindowStyle = ProcessWindowStyle.Normal
 
         proc.StartInfo = startInfo
